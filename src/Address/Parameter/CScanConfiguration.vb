@@ -761,6 +761,9 @@ Namespace Address.Parameter
         <System.Xml.Serialization.XmlIgnoreAttribute()> _
         Public Property IsDividedReading() As Boolean
             Get
+                If myDividedReading Is Nothing OrElse myDividedReading.Length = 0 Then
+                    Return (False)
+                End If
                 Return (CBool(myDividedReading))
             End Get
             Set(ByVal Value As Boolean)
@@ -771,6 +774,9 @@ Namespace Address.Parameter
         <System.Xml.Serialization.XmlIgnoreAttribute()> _
         Public Property IsDoneStamp() As Boolean
             Get
+                If myDoneStamp Is Nothing OrElse myDoneStamp.Length = 0 Then
+                    Return (False)
+                End If
                 Return (CBool(myDoneStamp))
             End Get
             Set(ByVal Value As Boolean)

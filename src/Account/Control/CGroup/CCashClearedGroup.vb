@@ -44,7 +44,10 @@ Public Class CCashClearedGroup
     End Property
 
     Public Sub CopyFrom(ByVal from As [CCashClearedGroup])
-
+        myCashClearedGroups = New CObjectCollection(Of CCashClearedGroupElement)
+        For Each element As CCashClearedGroupElement In from.CashClearedGroups
+            myCashClearedGroups.Add(element)
+        Next
     End Sub
 #End Region
 
