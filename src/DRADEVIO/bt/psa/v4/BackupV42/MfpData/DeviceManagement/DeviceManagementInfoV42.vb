@@ -496,7 +496,7 @@ Namespace Global.DRADEVIO.bt.psa.v4.BackupV42.MfpData.DeviceManagement
         Public Function Copy() As CBackupDeviceManagementInfoCollection
             Dim data As CBackupDeviceManagementInfoCollection = New CBackupDeviceManagementInfoCollection()
             For i As Integer = 0 To Count - 1
-                data.Add(Item(i))
+                data.List.Add(Item(i).Copy())
             Next i
             Return data
         End Function
