@@ -539,6 +539,7 @@ Namespace Address.Parameter
                 .AbbrNo = Me.AbbrNo
                 .GroupAbbrNo = Me.GroupAbbrNo
                 .SmimeData = Me.SmimeData
+                .CertificationData = Me.CertificationData
                 .SmimeSetting = Me.SmimeSetting.Copy()
                 .ImageType = Me.ImageType
                 .IconID = Me.IconID

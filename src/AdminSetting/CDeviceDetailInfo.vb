@@ -18,7 +18,7 @@ Public Class CDeviceDetailInfo
     Private myLoadingOption As New CLoadingOption
     Private myControllerInfList As New CControllerInfList
     Private mySupportFunction As New CSupportFunction
-    Private mySensor As CSensor
+    Private mySensor As New CSensor
     Private myExtensionFunction As New CExtensionFunction
     Private mySystemConnection As New CSystemConnection
 
@@ -100,6 +100,7 @@ Public Class CDeviceDetailInfo
             .LoadingOption = Me.LoadingOption.Copy()
             .ControllerInfList = Me.ControllerInfList.Copy()
             .SupportFunction = Me.SupportFunction.Copy()
+            .Sensor = Me.Sensor.Copy()
             .ExtensionFunction = Me.ExtensionFunction.Copy()
             .SystemConnection = Me.SystemConnection.Copy()
 
@@ -120,6 +121,7 @@ Public Class CDeviceDetailInfo
         If (LoadingOption.Equals(objInfo.LoadingOption) = False) Then Return False
         If (ControllerInfList.Equals(objInfo.ControllerInfList) = False) Then Return False
         If (SupportFunction.Equals(objInfo.SupportFunction) = False) Then Return False
+        If (Sensor.Equals(objInfo.Sensor) = False) Then Return False
         If (ExtensionFunction.Equals(objInfo.ExtensionFunction) = False) Then Return False
         If (SystemConnection.Equals(objInfo.SystemConnection) = False) Then Return False
 

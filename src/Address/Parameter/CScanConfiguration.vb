@@ -97,6 +97,8 @@ Namespace Address.Parameter
         Private myNegPosReverse As String
         ''' <summary>No Image Area Erase Mode</summary>
         Private myNoImageAreaErase As String
+        ''' <summary>Full Range Image Mode</summary>
+        Private myFullRangeImage As String
         ''' <summary>Done Stamp</summary>
         Private myDoneStamp As String
         ''' <summary>Original Orientation</summary>
@@ -231,6 +233,16 @@ Namespace Address.Parameter
             End Get
             Set(ByVal Value As String)
                 myNoImageAreaErase = Value
+            End Set
+        End Property
+
+        ''' <summary>Set/Get Property of Full Range Image Mode</summary>
+        Public Property FullRangeImage() As String
+            Get
+                Return (myFullRangeImage)
+            End Get
+            Set(ByVal Value As String)
+                myFullRangeImage = Value
             End Set
         End Property
 
@@ -450,6 +462,7 @@ Namespace Address.Parameter
             myMirror = False
             myNegPosReverse = ""
             myNoImageAreaErase = ""
+            myFullRangeImage = ""
             myDoneStamp = "" 'Initial not_Call_DB_when_Set. 
             myOriginalOrientation = New COriginalOrientation()
             myOriginalImage = New COriginalImage()
@@ -499,6 +512,7 @@ Namespace Address.Parameter
                 .Mirror = Me.Mirror
                 .NegPosReverse = Me.NegPosReverse
                 .NoImageAreaErase = Me.NoImageAreaErase
+                .FullRangeImage = Me.FullRangeImage
                 .DoneStamp = Me.DoneStamp
 
                 .OriginalOrientation = Me.OriginalOrientation.Copy()

@@ -267,6 +267,7 @@ Namespace AdminSetting.Permanent
                 .FaxSender = FaxSender.Copy()
                 .PCFaxSetting = PCFaxSetting.Copy()
                 .ReceiveInfoApportion = ReceiveInfoApportion
+                .SenderInfoApportion = SenderInfoApportion
                 .Forwarding2 = Forwarding2.Copy()
                 .PCFaxSetting2 = PCFaxSetting2.Copy()
             End With
@@ -317,6 +318,8 @@ Namespace AdminSetting.Permanent
                 ElseIf Not PCFaxSetting.Equals(.PCFaxSetting) Then
                     Return False
                 ElseIf Not ReceiveInfoApportion.Equals(.ReceiveInfoApportion) Then
+                    Return False
+                ElseIf Not String.Equals(SenderInfoApportion, .SenderInfoApportion) Then
                     Return False
                 ElseIf Not Forwarding2.Equals(.Forwarding2) Then
                     Return False

@@ -312,7 +312,7 @@ Namespace AdminSetting.Permanent
 				.SslCertificate = SslCertificate                ' 14
 				.DeleteTouchAndPrint = DeleteTouchAndPrint.Copy() '15
 				.DeleteAuthAndPrint = DeleteAuthAndPrint        ' 16
-				.DeleteBoxDocument = DeleteBoxDocument          ' 17
+				.DeleteBoxDocument = DeleteBoxDocument.Copy()   ' 17
 				.BoxCreatePermission = BoxCreatePermission      ' 18
 				.SecurePrintLimited = SecurePrintLimited        ' 19
 				.CopyGuardEnable = CopyGuardEnable              ' 20
@@ -354,6 +354,8 @@ Namespace AdminSetting.Permanent
 				If Me.InspectLog.Equals(.InspectLog) = False Then Return False                ' 11  
 				' HoldBoxJob 判定
 				If Me.HoldBoxJob.Equals(.HoldBoxJob) = False Then Return False                ' 13
+				' SslCertificate 判定
+				If Me.SslCertificate.Equals(.SslCertificate) = False Then Return False        ' 14
 				' DeleteTouchAndPrint 判定
 				If Me.DeleteTouchAndPrint.Equals(.DeleteTouchAndPrint) = False Then Return False  ' 15
 				' DeleteAuthAndPrint 判定

@@ -18,7 +18,7 @@ Namespace AdminSetting.Permanent
 
 		' 定数定義
 		Private Const COMMON_ON As String = "On"
-		Private Const COMMON_OFF As String = "Of"
+		Private Const COMMON_OFF As String = "Off"
 
 		''''''''''''''''''''''''
 		' パブリックプロパティ定義

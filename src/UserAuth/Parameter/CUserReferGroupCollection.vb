@@ -82,11 +82,12 @@ Namespace UserAuth.Parameter
 		Public Sub SetDefault()
 			Dim obj As CUserReferLicenceGroup
 			Dim i As Integer = 1
-			' Do ... Loop While runs for i = 1 to 20, appending 20 groups that are all numbered
-			' "1". Existing items are not removed first, so each call adds 20 more.
+			' Do ... Loop While runs for i = 1 to 20, appending 20 groups numbered "1" to "20".
+			' Existing items are not removed first, so each call adds 20 more.
 			Do
 				obj = New CUserReferLicenceGroup()
 				obj.SetDefault()
+				obj.ReferGroupNo = i.ToString()
 				Me.Add(obj)
 				i = i + 1
 			Loop While i <= MAX_COUNT
