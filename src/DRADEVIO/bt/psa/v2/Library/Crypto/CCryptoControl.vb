@@ -13,17 +13,7 @@ Namespace Global.DRADEVIO.bt.psa.v2.Library.Crypto
         ''' <param name="_FileName">ファイル名</param>
         ''' <param name="_Key">暗号化キー</param>
         Public Shared Function GetEncryptedStream(ByVal _FileName As String, ByVal _Key As Byte()) As IO.Stream
-            Dim oFile As New IO.FileStream(_FileName, IO.FileMode.Create, IO.FileAccess.Write)
-            Try
-                Using oAes As System.Security.Cryptography.Aes = CreateAes(_Key)
-                    oAes.GenerateIV()
-                    oFile.Write(oAes.IV, 0, oAes.IV.Length)
-                    Return New System.Security.Cryptography.CryptoStream(oFile, oAes.CreateEncryptor(), System.Security.Cryptography.CryptoStreamMode.Write)
-                End Using
-            Catch
-                oFile.Close()
-                Throw
-            End Try
+            Return OpenCryptoStream(New IO.FileStream(_FileName, IO.FileMode.Create, IO.FileAccess.Write), _Key, System.Security.Cryptography.CryptoStreamMode.Write)
         End Function
 
         ''' <summary>
@@ -33,26 +23,33 @@ Namespace Global.DRADEVIO.bt.psa.v2.Library.Crypto
         ''' <param name="_FileName">ファイル名</param>
         ''' <param name="_Key">復号キー</param>
         Public Shared Function GetDecryptedStream(ByVal _FileName As String, ByVal _Key As Byte()) As IO.Stream
-            Dim oFile As New IO.FileStream(_FileName, IO.FileMode.Open, IO.FileAccess.Read)
+            Return OpenCryptoStream(New IO.FileStream(_FileName, IO.FileMode.Open, IO.FileAccess.Read), _Key, System.Security.Cryptography.CryptoStreamMode.Read)
+        End Function
+#End Region
+
+#Region " private func. "
+        ''' <summary>
+        ''' Writes a new IV at the head of the file, or reads it back, and wraps the file in an AES
+        ''' stream of that mode. The file is closed when this fails.
+        ''' </summary>
+        Private Shared Function OpenCryptoStream(ByVal oFile As IO.FileStream, ByVal _Key As Byte(), ByVal _Mode As System.Security.Cryptography.CryptoStreamMode) As IO.Stream
             Try
-                Using oAes As System.Security.Cryptography.Aes = CreateAes(_Key)
+                Using oAes As System.Security.Cryptography.Aes = System.Security.Cryptography.Aes.Create()
+                    oAes.Key = System.Security.Cryptography.SHA256.HashData(_Key)
+                    If _Mode = System.Security.Cryptography.CryptoStreamMode.Write Then
+                        oAes.GenerateIV()
+                        oFile.Write(oAes.IV, 0, oAes.IV.Length)
+                        Return New System.Security.Cryptography.CryptoStream(oFile, oAes.CreateEncryptor(), _Mode)
+                    End If
                     Dim byteIV(oAes.BlockSize \ 8 - 1) As Byte
                     oFile.ReadExactly(byteIV, 0, byteIV.Length)
                     oAes.IV = byteIV
-                    Return New System.Security.Cryptography.CryptoStream(oFile, oAes.CreateDecryptor(), System.Security.Cryptography.CryptoStreamMode.Read)
+                    Return New System.Security.Cryptography.CryptoStream(oFile, oAes.CreateDecryptor(), _Mode)
                 End Using
             Catch
                 oFile.Close()
                 Throw
             End Try
-        End Function
-#End Region
-
-#Region " private func. "
-        Private Shared Function CreateAes(ByVal _Key As Byte()) As System.Security.Cryptography.Aes
-            Dim oAes As System.Security.Cryptography.Aes = System.Security.Cryptography.Aes.Create()
-            oAes.Key = System.Security.Cryptography.SHA256.HashData(_Key)
-            Return oAes
         End Function
 #End Region
 
