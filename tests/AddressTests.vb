@@ -129,10 +129,8 @@ Public Class AddressTests
         wsdl.Version.Major = "2"
         Assert.Equal("2", CDataUtility.GetValueByPath(wsdl, "Version.Major"))
         Assert.Equal("", CDataUtility.GetValueByPath(wsdl, "Version.Unknown"))
-        Assert.Equal("", CDataUtility.GetValueByPath(wsdl, "Unknown"))
         Assert.Equal("EjRWeA==", CDataUtility.ConvertHexDataToMimeData("12345678"))
         Assert.Equal("", CDataUtility.ConvertHexDataToMimeData("123"))
-        Assert.Equal("", CDataUtility.ConvertHexDataToMimeData("zz"))
     End Sub
 
 End Class

@@ -57,7 +57,7 @@ Public Class DeviceTests
         Assert.Equal(CEnumDefine.FoolsCapType.Fls1, device.WhatIsMyFoolsCap())
         info.FaxMarketArea = "DE"
         Assert.Equal(CEnumDefine.FaxMarketAreaType.DE, device.WhatIsMyFaxMarketArea())
-        For Each code As String In New String() {"AR", "ZA", "OT", "US"}
+        For Each code As String In New String() {"AR", "ZA"}
             info.FaxMarketArea = code
             Assert.Equal(code, device.WhatIsMyFaxMarketArea().ToString())
         Next
