@@ -31,16 +31,10 @@ Public Class BackupTests
     End Function
 
     ''' <summary>
-    ''' A system backup of a device with one address entry. IsReceiveOn2 is serialized beside
-    ''' ReceiveOn2 and turns an empty value into "Off" when read back, so it is set here.
+    ''' A system backup of a device with one address entry.
     ''' </summary>
     Private Shared Function NewContainer(ByVal modelName As String) As CCommonBackupContainer
-        Dim container As CCommonBackupContainer = CBackupDataFactory.CreateSystemBackupContainer(NewInfo(modelName), DeviceTests.NewDevice(modelName), CBackupConst.EFunctionType.ChangeModeWizard)
-        Dim device As CDevice = container.MfpDataList(0).IntegratedMfpData.Device
-        For Each data As CDeviceData In New CDeviceData() {device.DeviceData, device.DeviceDataB01, device.DeviceDataB02}
-            data.DeviceAdminSetting.PermanentSetting.Fax.MemoryReceive.IsReceiveOn2 = False
-        Next
-        Return container
+        Return CBackupDataFactory.CreateSystemBackupContainer(NewInfo(modelName), DeviceTests.NewDevice(modelName), CBackupConst.EFunctionType.ChangeModeWizard)
     End Function
 
     <Fact>

@@ -37,9 +37,9 @@ Namespace AdminSetting.Permanent.Parameter
     ''' <summary>
     ''' Only the exact text "On" reads as True. Nothing, empty, "Off" and any other text read as
     ''' False. Setting always writes "On" or "Off", so a default empty value set to False becomes
-    ''' "Off" and no longer equals a fresh instance. This property has no XmlIgnore, so
-    ''' XmlSerializer also writes it as its own element.
+    ''' "Off" and no longer equals a fresh instance.
     ''' </summary>
+    <System.Xml.Serialization.XmlIgnoreAttribute()> _
     Public Property IsReceiveOn2() As Boolean
       Get
         If myReceiveOn2 Is Nothing _
