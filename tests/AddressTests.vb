@@ -94,6 +94,7 @@ Public Class AddressTests
         Assert.Equal("Name5", record(Array.IndexOf(header, "Name")))
         Assert.Equal("sales@example.com", record(Array.IndexOf(header, "EMailTo")))
         Assert.Equal("Public", record(Array.IndexOf(header, "AddressKind")))
+        Assert.Equal("Private", abbr.AddressKind)
         Assert.Equal("Name5" & vbCrLf & "" & vbCrLf & abbr.WellUse & vbCrLf & abbr.SendConfiguration.AddressInfo.GetKeyString(), abbr.GetKeyString())
 
         Dim group As New CGroupAbbr()

@@ -432,8 +432,9 @@ Namespace Address
 				"FaxConfiguration.IfaxMode.Capability.Compression.JpegGray" _
 			}
 
-			' This overwrites the entry's own AddressKind as a side effect, so the exported
-			' AddressKind column is always "Public".
+			' AddressKind is "Public" only while the record is built, so the exported
+			' AddressKind column is always "Public" and the entry keeps its own.
+			Dim strOldAddressKind As String = AddressKind
 			AddressKind = "Public"
 
 			Dim i As Integer
@@ -445,6 +446,7 @@ Namespace Address
 					strBuffer.Append(vbTab)
 				End If
 			Next
+			AddressKind = strOldAddressKind
 
 			Return strBuffer.ToString
 		End Function
