@@ -270,6 +270,7 @@ Namespace Address.Parameter
             Me.myDateType = ComDateType1
             Me.myTimeType = ComTimeTypeOff
             Me.myCharacterPoint = ComCharacterSizePoint10
+            Me.myCharacterSize = ""
             Me.myCharacterType = CHARACTERTYPE_SERIF
             Me.myPosition = ComPositionLeftTop
             Me.myColor = ComColorBlack
