@@ -132,9 +132,11 @@ Namespace Address.Parameter
         ''' </summary>
         Public Sub SetDefault()
 
-            ' Only the level is reset. OpenPassword and AuthorizeSetting keep their values, so a
-            ' reset object can still differ from a new one in Equals.
+            ' Level, open password and AuthorizeSetting are all reset, so a reset object
+            ' compares equal to a new one in Equals.
             myEncipherLevel = EncipherLevel_None
+            myOpenPassword = ""
+            myAuthorizeSetting = New CAuthorizeSetting
 
         End Sub
 #End Region
