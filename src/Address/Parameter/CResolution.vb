@@ -95,10 +95,10 @@ Namespace Address.Parameter
         ''' <summary>Initialize Class</summary>
         Public Sub New()
             myDpi = New CDpi()
-            ' A new instance starts at Dpi200x100, but SetDefault picks Dpi200x200. Equals
-            ' compares Type as exact text, so a freshly built instance and a reset one are
-            ' unequal.
-            myType = CResolution.ScanType_Dpi_200_100
+            ' A new instance starts at Dpi200x200, the same Type that SetDefault picks. Equals
+            ' compares Type as exact text, so a freshly built instance and a reset one have
+            ' equal Type.
+            myType = CResolution.ScanType_Dpi_200_200
         End Sub
 
         ''' <summary>Copy The Instance of Scan Resolution Info</summary>
