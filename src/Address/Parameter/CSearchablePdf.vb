@@ -122,6 +122,7 @@ Namespace Address.Parameter
             ' SetDefault writes "Off" rather than leaving the value empty, which makes a reset
             ' instance unequal to a new one in Equals.
             myEnable = COMMON_OFF
+            mySelectLanguage = ""
             myDirectionCorrectionSetting = COMMON_OFF
         End Sub
 
