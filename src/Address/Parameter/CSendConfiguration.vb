@@ -166,6 +166,7 @@ Namespace Address.Parameter
             ' SendGroup goes back to the constructor value. The nested objects are reset in place,
             ' so they must not be Nothing.
             mySendGroup = SendGroup_Scan
+            myTargetAddressType = "Single"
 
             myNotificationMode.SetDefault()
             myEmailInfo.SetDefault()
