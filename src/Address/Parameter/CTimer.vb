@@ -86,7 +86,8 @@ Namespace Address.Parameter
         <System.Xml.Serialization.XmlIgnoreAttribute()> _
         Public Property IsEnable As Boolean
             Get
-                Return CBool(myEnable)
+                ' Empty or Nothing reads False.
+                Return Not String.IsNullOrEmpty(myEnable) AndAlso CBool(myEnable)
             End Get
             Set(Value As Boolean)
                 ' Writes "True" or "False".
