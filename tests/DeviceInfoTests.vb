@@ -57,6 +57,8 @@ Public Class DeviceInfoTests
         bits.FunctionCode = "100000100000"
         Assert.True(bits.IsFEK)
         Assert.True(bits.IsSEARCHABLE_PDF)
+        bits.FunctionCode = ""
+        Assert.False(bits.IsFEK)
         bits.FunctionCode = "000000000000"
         Assert.False(bits.IsFEK)
         bits.FunctionCode = "1"

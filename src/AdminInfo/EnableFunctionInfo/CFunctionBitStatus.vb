@@ -67,7 +67,10 @@ Namespace AdminInfo.EnableFunctionInfo
             ' index 5 is the seventh from the left.
             Dim i As Integer
             '1. 7\WF(&'FW\Functioncode \r  VöK0
-            If sSource Is Nothing OrElse sSource.Length = 0 Then Exit Sub
+            If sSource Is Nothing OrElse sSource.Length = 0 Then
+                If myFuncBitList IsNot Nothing Then myFuncBitList.Clear()
+                Exit Sub
+            End If
 
             '2. ÅHbg
             If myFuncBitList Is Nothing Then myFuncBitList = New System.Collections.ArrayList
