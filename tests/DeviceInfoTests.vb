@@ -3,6 +3,7 @@ Imports DRADEVIO.bt.psa.v4.DataObjectV42.Device.AdminInfo.Counter.Parameter
 Imports DRADEVIO.bt.psa.v4.DataObjectV42.Device.AdminInfo.Status
 Imports DRADEVIO.bt.psa.v4.DataObjectV42.Device.AdminInfo.EnableFunctionInfo
 Imports DRADEVIO.bt.psa.v4.DataObjectV42.Device.AdminInfo.Certificate
+Imports DRADEVIO.bt.psa.v4.DataObjectV42.Device.AdminSetting.DetailInfo
 
 ''' <summary>
 ''' Device information: counters by type, status text, function bits, time zones and validity.
@@ -64,6 +65,7 @@ Public Class DeviceInfoTests
         bits.FunctionCode = "1"
         Assert.False(bits.IsFEK)
         Assert.False(bits.IsSEARCHABLE_PDF)
+        Assert.False(New CSupportFunction().IsSupportCopy)
 
         Dim zone As New CCommonTimeAccessValue()
         zone.GmtDirection = "East"

@@ -27,8 +27,8 @@ Namespace AdminSetting.DetailInfo
         Dim myFax2 As String = ""
         ''' <summary>
         ''' CStr(False) gives "False", so SipAdapter and Ifax read False in their IsSupport views
-        ''' from the start. Copy, Print, Scan, Fax and Fax2 start empty, and VB's String-to-Boolean
-        ''' conversion rejects an empty string.
+        ''' from the start. Copy, Print, Scan, Fax and Fax2 start empty, which their IsSupport views
+        ''' read as False.
         ''' </summary>
         Dim mySipAdapter As String = CStr(False)
         Dim myIfax As String = CStr(False)
@@ -187,8 +187,8 @@ Namespace AdminSetting.DetailInfo
             Get
                 ' This uses VB's implicit String-to-Boolean conversion. "True" or "False" in any
                 ' case and numeric text such as "0" or "1" are accepted, and other text throws
-                ' InvalidCastException.
-                Return myCopy
+                ' InvalidCastException. Empty or Nothing reads False.
+                Return Not String.IsNullOrEmpty(myCopy) AndAlso CBool(myCopy)
             End Get
             Set(ByVal _value As Boolean)
                 ' The setter stores "True" or "False", not "On" or "Off", so this field uses a
@@ -201,7 +201,7 @@ Namespace AdminSetting.DetailInfo
         <XmlIgnore()> _
         Public Property IsSupportPrint() As Boolean
             Get
-                Return myPrint
+                Return Not String.IsNullOrEmpty(myPrint) AndAlso CBool(myPrint)
             End Get
             Set(ByVal _value As Boolean)
                 myPrint = _value
@@ -212,7 +212,7 @@ Namespace AdminSetting.DetailInfo
         <XmlIgnore()> _
         Public Property IsSupportScan() As Boolean
             Get
-                Return myScan
+                Return Not String.IsNullOrEmpty(myScan) AndAlso CBool(myScan)
             End Get
             Set(ByVal _value As Boolean)
                 myScan = _value
@@ -223,7 +223,7 @@ Namespace AdminSetting.DetailInfo
         <XmlIgnore()> _
         Public Property IsSupportFax() As Boolean
             Get
-                Return myFax
+                Return Not String.IsNullOrEmpty(myFax) AndAlso CBool(myFax)
             End Get
             Set(ByVal _value As Boolean)
                 myFax = _value
@@ -235,7 +235,7 @@ Namespace AdminSetting.DetailInfo
         <XmlIgnore()> _
         Public Property IsSupportFax2nd() As Boolean
             Get
-                Return myFax2
+                Return Not String.IsNullOrEmpty(myFax2) AndAlso CBool(myFax2)
             End Get
             Set(ByVal _value As Boolean)
                 myFax2 = _value

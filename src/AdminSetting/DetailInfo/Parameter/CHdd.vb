@@ -121,10 +121,9 @@ Namespace AdminSetting.DetailInfo.Parameter
         Public Property IsInstalled() As Boolean
             Get
                 ' CBool on a string accepts "True" or "False" in any case, and numeric text, where
-                ' "0" gives False and "1" gives True. The initial "" or any other text raises
-                ' InvalidCastException, so Installed or IsInstalled must be set before this is
-                ' read.
-                Return CBool(myInstalled)
+                ' "0" gives False and "1" gives True. The initial "" or Nothing reads False, and
+                ' any other text raises InvalidCastException.
+                Return Not String.IsNullOrEmpty(myInstalled) AndAlso CBool(myInstalled)
             End Get
             Set(ByVal Value As Boolean)
                 ' CStr(True) is "True", which CBool reads back, so a value written here
