@@ -122,6 +122,7 @@ Public Class SettingsTests
         range.EndAddress = "192.0.2.9"
         range.ClearRange()
         Assert.Equal({"0.0.0.0", "0.0.0.0"}, {range.StartAddress, range.EndAddress})
+        Assert.False(New CMailReceiveSmtp().IsEnable)
     End Sub
 
 End Class

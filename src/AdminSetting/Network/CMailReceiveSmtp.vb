@@ -19,7 +19,7 @@ Namespace AdminSetting.Network
         Public Const SslType_SslBoth As String = "SslBoth"
 
 #Region " Member Variable "
-        Private myEnable As String = "False"
+        Private myEnable As String = SslType_Off
         Private mySslType As String = SslType_Off
         ''' <summary>
         ''' 25 and 465 are the usual ports for plain SMTP and for SMTP over SSL. PortNo and
