@@ -123,6 +123,9 @@ Public Class SettingsTests
         range.ClearRange()
         Assert.Equal({"0.0.0.0", "0.0.0.0"}, {range.StartAddress, range.EndAddress})
         Assert.False(New CMailReceiveSmtp().IsEnable)
+        Dim windows As New CWindowsNetwork()
+        windows.IsEnable = True
+        Assert.True(windows.Copy().IsEnable)
     End Sub
 
 End Class

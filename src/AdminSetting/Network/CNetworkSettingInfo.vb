@@ -522,6 +522,7 @@ Namespace AdminSetting.Network
                 .PrintFunction = PrintFunction.Copy
                 .Wins = Wins.Copy
                 .DirectHosting = DirectHosting
+                .IsEnable = IsEnable
             End With
             Return buf
         End Function
@@ -541,6 +542,7 @@ Namespace AdminSetting.Network
                 If PrintFunction.Equals(.PrintFunction) = False Then Return False
                 If Wins.Equals(.Wins) = False Then Return False
                 If DirectHosting.Equals(.DirectHosting) = False Then Return False
+                If IsEnable <> .IsEnable Then Return False
             End With
             Return True
         End Function
