@@ -70,6 +70,7 @@ Public Class SettingsTests
         Assert.Null(wins.GetItemByPriority("Secondary"))
 
         Dim users As New CUserList()
+        Assert.False(users.IsSetPassword())
         Dim reader As New CSnmpUser()
         reader.AccessType = "ReadOnly"
         Dim writer As New CSnmpUser()

@@ -182,17 +182,17 @@ Namespace AdminSetting.Network
 
             'ReadWrite権限に対して認証・暗号化パスワードが設定されているか
             user = GetItemByAccessType("ReadWrite")
-            ' The list must hold a "ReadWrite" user. Otherwise user is Nothing and this line
-            ' throws NullReferenceException. Or evaluates both sides.
-            If user.IsEnableAuthPassword Or user.IsEnablePrivacyPassword Then
+            ' When the list holds no "ReadWrite" user, user is Nothing and this check is False.
+            ' Or evaluates both sides.
+            If user IsNot Nothing AndAlso (user.IsEnableAuthPassword Or user.IsEnablePrivacyPassword) Then
                 Return True
 
             Else
                 'Read権限に対して認証・暗号化パスワードが設定されているか
                 user = GetItemByAccessType("ReadOnly")
-                ' Reached only when the ReadWrite user has neither password. The list must then
-                ' also hold a "ReadOnly" user, or this line throws the same way.
-                If user.IsEnableAuthPassword Or user.IsEnablePrivacyPassword Then
+                ' Reached when there is no ReadWrite user or it has neither password. When the
+                ' list holds no "ReadOnly" user, this check is False as well.
+                If user IsNot Nothing AndAlso (user.IsEnableAuthPassword Or user.IsEnablePrivacyPassword) Then
                     Return True
 
                 Else
