@@ -90,6 +90,9 @@ Public Class SettingsTests
     <Fact>
     Public Sub NetworkChecksFindDuplicatesAmongEnteredItems()
         Dim pfs As New CPfsInfoList()
+        pfs.Add(New CPfsInfo())
+        Assert.True(pfs.IsAllDisable())
+        pfs.Clear()
         For Each entry In {True, False, True}
             Dim info As New CPfsInfo()
             info.IsEntry = entry

@@ -118,9 +118,9 @@ Namespace AdminSetting.Network.Parameter
             Dim one As CPfsInfo
             For i As Integer = 0 To Me.Count - 1
                 one = Item(i)
-                ' An entry counts only when IsEntry is True and its key, address and capsule mode
-                ' are all at their defaults. Any entry with IsEntry False keeps the result False.
-                If (one.IsEntry = True) AndAlso ((one.PreSharedKey = "") And (one.Address = "") And (one.CapsuleMode = CPfsInfo.CapsuleMode_Off)) Then
+                ' An entry counts when IsEntry is False, or when its key, address and capsule mode
+                ' are all at their defaults.
+                If (one.IsEntry = False) OrElse ((one.PreSharedKey = "") And (one.Address = "") And (one.CapsuleMode = CPfsInfo.CapsuleMode_Off)) Then
                     DisableCount = DisableCount + 1
                 End If
             Next
