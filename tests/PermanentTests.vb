@@ -18,6 +18,8 @@ Public Class PermanentTests
     Public Sub AuthDeviceReportsItsCardTypes()
         Dim setting As New CAuthDeviceSetting()
         Assert.Equal(CAuthDeviceSetting.AuthDataTypeEnum.None, setting.AuthDataType)
+        setting.CardAuthSetting.CardType = CAuthDeviceSetting.CardType_Hid
+        Assert.Equal(CAuthDeviceSetting.AuthDataTypeEnum.None, setting.AuthDataType)
         setting.DeviceAuthMethod = CAuthDeviceSetting.DeviceAuthMethod_CardAuth
         setting.CardAuthSetting.CardType = "Felica"
         Assert.Equal(CAuthDeviceSetting.AuthDataTypeEnum.Felica, setting.AuthDataType)

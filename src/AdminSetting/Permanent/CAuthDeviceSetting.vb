@@ -216,26 +216,26 @@ Namespace AdminSetting.Permanent
         Public ReadOnly Property AuthDataType() As AuthDataTypeEnum
             Get
                 ' The first match wins, so this order decides the result if more than one test is
-                ' true. Biometric, Felica, Mifare and HidIClass use this class's own checks, which
-                ' require the matching DeviceAuthMethod. The others ask CardAuthSetting directly
-                ' and do not pass through IsCard here.
+                ' true. All but FelicaPrivate use this class's own checks, which require the
+                ' matching DeviceAuthMethod. FelicaPrivate asks CardAuthSetting directly and does
+                ' not pass through IsCard here.
                 If Me.IsBiometric() Then
                     Return AuthDataTypeEnum.Biometric
                 ElseIf Me.IsFelica() Then
                     Return AuthDataTypeEnum.Felica
                 ElseIf Me.IsMifare() Then
                     Return AuthDataTypeEnum.Mifare
-                ElseIf CardAuthSetting.IsHid Then
+                ElseIf Me.IsHid() Then
                     Return AuthDataTypeEnum.Hid
-                ElseIf CardAuthSetting.IsMifarePid Then
+                ElseIf Me.IsMifarePid() Then
                     Return AuthDataTypeEnum.MifarePid
-                ElseIf CardAuthSetting.IsLegicPid Then
+                ElseIf Me.IsLegicPid() Then
                     Return AuthDataTypeEnum.LegicPid
-                ElseIf CardAuthSetting.IsSsfc Then
+                ElseIf Me.IsSsfc() Then
                     Return AuthDataTypeEnum.Ssfc
-                ElseIf CardAuthSetting.IsFcfGeneral Then
+                ElseIf Me.IsFcfGeneral() Then
                     Return AuthDataTypeEnum.FcfGeneral
-                ElseIf CardAuthSetting.IsFcfCampus Then
+                ElseIf Me.IsFcfCampus() Then
                     Return AuthDataTypeEnum.FcfCampus
                 ElseIf IsHidIClass() Then
                     Return AuthDataTypeEnum.HidIClass
