@@ -102,6 +102,9 @@ Public Class PermanentTests
         Assert.True(security.IsSerurityLevelHigh())
         security.SecurityLevel = ""
         Assert.True(security.IsSerurityLevelHigh())
+
+        Dim ifax As New CPermanentIfax()
+        Assert.Equal({CPermanentIfax.CharSet_us_ascii, CPermanentIfax.MaxResolutionSetting_SuperFine}, {ifax.CharSet, ifax.MaxResolutionSetting})
     End Sub
 
 End Class

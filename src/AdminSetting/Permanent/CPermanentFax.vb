@@ -413,7 +413,7 @@ Namespace AdminSetting.Permanent
                 myCharSet = value
             End Set
         End Property
-        Private myCharSet As String = "CharSet_us_ascii"
+        Private myCharSet As String = CharSet_us_ascii
 
         Public Property MaxResolutionSetting() As String
             Get
@@ -423,7 +423,7 @@ Namespace AdminSetting.Permanent
                 myMaxResolutionSetting = value
             End Set
         End Property
-        Private myMaxResolutionSetting As String = "MaxResolutionSetting_SuperFine"
+        Private myMaxResolutionSetting As String = MaxResolutionSetting_SuperFine
 
         Public Property MdnDsn() As CMdnDsn
             Get
