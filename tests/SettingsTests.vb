@@ -47,7 +47,7 @@ Public Class SettingsTests
         box.SearchKey = "b"
         Dim header As String() = CBoxInfo.GetPackageHeader().Split(vbTab)
         Assert.Equal(10, header.Length)
-        Assert.Equal(String.Join(vbTab, {"12", "alice", "1", "", "True", "Box12", "secret", "b", "", ""}) & vbTab, box.GetPackageDataRecord())
+        Assert.Equal(String.Join(vbTab, {"12", "alice", "1", "", "True", "Box12", "secret", "b", "", ""}), box.GetPackageDataRecord())
     End Sub
 
     <Fact>

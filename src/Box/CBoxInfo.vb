@@ -282,7 +282,7 @@ Namespace Box
             buf.Append(Me.Password + vbTab)
             buf.Append(Me.SearchKey + vbTab)
             buf.Append("" + vbTab)
-            buf.Append("" + vbTab)
+            buf.Append("")
 
             Return buf.ToString
         End Function
