@@ -307,8 +307,11 @@ Namespace Global.DRADEVIO.bt.psa.v4.BackupV42
                             System.IO.File.Move(tmpFile, _FileName)
                             System.IO.File.Delete(tmpBackupFile)
                         End If
+                    ElseIf Not _FileName.Equals(tmpFile) Then
+                        System.IO.File.Delete(tmpFile)
                     End If
                 Catch ex As Exception
+                    SaveWithAES = False
                 Finally
                     xtEn = Nothing
                 End Try
@@ -335,7 +338,7 @@ Namespace Global.DRADEVIO.bt.psa.v4.BackupV42
             End If
 
             '一時ファイル名を取得
-            strTempStr = IO.Path.GetFileName(IO.Path.GetTempFileName)
+            strTempStr = IO.Path.GetRandomFileName()
 
             'ディレクトリ名を取得
             strTempFolder = IO.Path.GetDirectoryName(strFileName)
