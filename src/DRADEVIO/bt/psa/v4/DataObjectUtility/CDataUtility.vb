@@ -36,8 +36,10 @@ Namespace Global.DRADEVIO.bt.psa.v4.DataObjectUtility
                     Return Convert.ToString(value)
                 End If
 
-                ' With no dot left, Point + 1 is 0, so the full name is looked up again on the
-                ' value.
+                ' With no dot left, the value read here is the result.
+                If Point = -1 Then
+                    Return Convert.ToString(value)
+                End If
                 Dim newPath As String = path.Substring(Point + 1)
                 Return GetValueByPath(value, newPath)
             Catch ex As Exception
