@@ -126,9 +126,8 @@ Namespace UserAuth.Parameter
         ''' </summary>
         Public Sub SetDefault()
             myAuthNo = ""
-            ' A reset sets UserType to empty, while a new object starts with "User", so a reset
-            ' object does not equal a fresh one.
-            myUserType = ""
+            ' A reset sets UserType to "User", the same value a new object starts with.
+            myUserType = "User"
             myTotalCounterList = New CTypeCounterCollection
             myCopyCounterList = New CTypeCounterCollection
             myPrintCounterList = New CTypeCounterCollection
