@@ -28,6 +28,7 @@ Public Class UserAuthTests
         Assert.Equal(CAuthSetting.EAuthMode.ServerTrackWith, setting.AuthenticateMode)
         Assert.Equal(CAuthSetting.EAuthModeSimple.UserAuthAndTrack, setting.SimpleAuthenticateMode)
         Assert.Equal(CAuthSetting.ETrackModeSimple.Account, setting.SimpleTrackMode)
+        Assert.Equal("", setting.AuthMode.ServerSetting.DefaultActiveDirectoryDomainInfo())
 
         Dim cases As New Dictionary(Of String(), CAuthSetting.EAuthMode) From {
             {{"None", "Password"}, CAuthSetting.EAuthMode.TrackPasswordOnly},

@@ -293,10 +293,9 @@ Namespace UserAuth.Parameter
                 ' select item 1.
                 Dim index As Integer = CInt(myDefaultActiveDirectoryDomain) - 1
 
-                If -1 < index Then
-                    ' No upper bound is checked, so the domain list must hold at least this many
-                    ' entries. With the default "1" and an empty list, Item raises
-                    ' ArgumentOutOfRangeException.
+                If -1 < index AndAlso index < myActiveDirectoryDomainInfoList.Count Then
+                    ' A position past the end of the domain list leaves the result as "", so the
+                    ' default "1" with an empty list gives "".
                     myValue = myActiveDirectoryDomainInfoList.Item(index).ActiveDirectoryDomain
                 End If
 
