@@ -57,10 +57,10 @@ Namespace UserAuth.Parameter
         Public Function Equals(ByVal objInfo As CUserBoxLimit) As Boolean
             Dim wObj As CUserBoxLimit = objInfo
 
-            ' LimitOn is compared ignoring case. Limit is compared only when IsLimitOn is True, so
-            ' two disabled limits are equal whatever their Limit text. objInfo must not be
-            ' Nothing.
-            If Me.LimitOn.ToLower.Equals(wObj.LimitOn.ToLower) = False Then
+            ' LimitOn is compared ignoring case, and both must also agree on IsLimitOn. Limit is
+            ' compared only when IsLimitOn is True, so two disabled limits are equal whatever
+            ' their Limit text. objInfo must not be Nothing.
+            If Me.LimitOn.ToLower.Equals(wObj.LimitOn.ToLower) = False OrElse Me.IsLimitOn <> wObj.IsLimitOn Then
                 Equals = False
             ElseIf Me.IsLimitOn = True Then
                 If Me.Limit.Equals(wObj.Limit) = False Then
