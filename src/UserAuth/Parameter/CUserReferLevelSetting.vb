@@ -30,8 +30,8 @@ Namespace UserAuth.Parameter
 
 #Region "Constructor"
 		Public Sub New()
-			' A new object starts enabled, whereas SetDefault leaves it disabled.
-			Me.myEnableReferLevel = "On"
+			' A new object starts disabled, as SetDefault leaves it.
+			Me.myEnableReferLevel = "Off"
 			Me.myReferLevel = "0"
 		End Sub
 #End Region
