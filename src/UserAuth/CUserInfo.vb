@@ -542,7 +542,7 @@ Namespace UserAuth
             Return sb.ToString()
         End Function
 
-        '40055　ユーザー情報　登録済みでない場合は、エラーにする　register user info when authdata is error
+        'ユーザー情報　登録済みでない場合は、エラーにする　register user info when authdata is error
         '登録可能ならTrueをかえす
         Public Overloads Function HasAuthData(ByVal deviceAuthType As CAuthDeviceSetting.AuthDataTypeEnum, Optional ByVal sBioType As String = "") As Boolean
 

@@ -7,10 +7,8 @@ Namespace Address.Parameter
     <System.Xml.Serialization.XmlTypeAttribute(TypeName:="SMimeSetting")> _
     Public Class CSMimeSetting
 
-        ' CRM 1788 Start
         Public Const ADDRESSTYPE_ABBR As String = "Abbr"
         Public Const ADDRESSTYPE_PROGRAM As String = "Program"
-        ' CRM 1788 End
 
         '----- Definition of field name of XML
         Private myAddressType As String = ""                ' Attribute: AddressType

@@ -20,8 +20,8 @@ Namespace AdminSetting.Permanent
         ''' The lock strings start empty. Their Is* getters treat empty as "False" and store that
         ''' value on first read.
         ''' </summary>
-        Private myMagnificationLock As String = ""                  '(1970)拡大縮小率には、拡大比率や、縮小比率が含まれる。（編集方法が不明）
-        Private myOverlayLock As String = ""                        '(1970)オーバーレイ機能(自動オーバーレイを含む)には、ページオーバーレイ機能と、日付写真付きオーバーレイ機能が含まれる。
+        Private myMagnificationLock As String = ""                  '拡大縮小率には、拡大比率や、縮小比率が含まれる。（編集方法が不明）
+        Private myOverlayLock As String = ""                        'オーバーレイ機能(自動オーバーレイを含む)には、ページオーバーレイ機能と、日付写真付きオーバーレイ機能が含まれる。
         Private myAddressLock As String = ""                        'Address Prohibited （セキュリティ設定時のみ有効）
         Private myDeleteJobLock As String = ""
         Private myPriorityJobChangeLock As String = ""
@@ -42,7 +42,7 @@ Namespace AdminSetting.Permanent
         Public Const DirectEditAddressLock_Off As String = "Off"
         Private myFromAddressLock As String = ""                    'SecuritySetting_Admin_ScanSetting_5-UseFromAddress
         Private myFromAddressLock2 As String = ""                   'SecuritySetting_Admin_ScanSetting_5-UseFromAddress2
-        Private myAuthDataRegisterLock As String = ""               '(1970)認証データ登録/変更禁止
+        Private myAuthDataRegisterLock As String = ""               '認証データ登録/変更禁止
         '--------------------------------------------------------------------------
         '	名称	:	ProtectCopyProgramList
         '	機能	:	ProtectCopyProgramListプロパティ
@@ -519,7 +519,7 @@ Namespace AdminSetting.Permanent
         Private myAutoReset As New CAutoReset
         Private myAdfReset As String = ""
         Private myNextJobReset As New CNextJobReset
-        Private myAutoClearByUser As String = ""                    '(1970)オートクリア後にユーザー設定を削除するかどうか
+        Private myAutoClearByUser As String = ""                    'オートクリア後にユーザー設定を削除するかどうか
         Private myInitialMode As New CInitialMode
         Private myScanDisplay As New CScanDisplay
         Private myFaxDisplay As New CFaxDisplay

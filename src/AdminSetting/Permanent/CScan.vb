@@ -11,7 +11,6 @@ Namespace AdminSetting.Permanent
     <XmlType(TypeName:="Scan")> _
     Public Class CScan
 
-        ' add #12389... 
         Private myContentSettingList As New CContentSettingCollection
 
         ''' <summary>
@@ -22,9 +21,7 @@ Namespace AdminSetting.Permanent
         Private myPrefixSettingList As New CPrefixSettingCollection
         Private mySuffixSettingList As New CSuffixSettingCollection
 
-        '↓#14327
         Private myPrintInSending As New CPrintInSending
-        '↑#14327
 
         Private myScanFunction As New CScanPermanentFunction
         Private myScanDefault As New CScanDefault
@@ -40,9 +37,7 @@ Namespace AdminSetting.Permanent
                 .SubjectSettingList = SubjectSettingList.Copy
                 .PrefixSettingList = PrefixSettingList.Copy
                 .SuffixSettingList = SuffixSettingList.Copy
-                '↓#14327
                 .PrintInSending = PrintInSending.Copy
-                '↑#14327
                 .ScanFunction = ScanFunction.Copy
                 .ScanDefault = ScanDefault.Copy
 
@@ -70,9 +65,7 @@ Namespace AdminSetting.Permanent
                 If Me.SubjectSettingList.Equals(.SubjectSettingList) = False Then Return False
                 If Me.PrefixSettingList.Equals(.PrefixSettingList) = False Then Return False
                 If Me.SuffixSettingList.Equals(.SuffixSettingList) = False Then Return False
-                '↓#14327
                 If Me.PrintInSending.Equals(.PrintInSending) = False Then Return False
-                '↑#14327
                 If Me.ScanFunction.Equals(.ScanFunction) = False Then Return False
                 If Me.ScanDefault.Equals(.ScanDefault) = False Then Return False
 
@@ -125,7 +118,6 @@ Namespace AdminSetting.Permanent
             End Set
         End Property
 
-        '↓#14327
         Public Property PrintInSending() As CPrintInSending
             Get
                 Return myPrintInSending
@@ -134,7 +126,6 @@ Namespace AdminSetting.Permanent
                 myPrintInSending = Value
             End Set
         End Property
-        '↑#14327
 
         <XmlElement(ElementName:="Function")> _
         Public Property ScanFunction() As CScanPermanentFunction

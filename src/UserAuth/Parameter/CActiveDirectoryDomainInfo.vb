@@ -53,7 +53,7 @@ Namespace UserAuth.Parameter
             ' constructor guarantees that unless a setter assigns Nothing later.
             myIndex = "1"   '初期値
             myEntry = "False"   '初期値
-            myActiveDirectoryDomain = ""    '初期値 40040　未設定があると情報表示がクラッシュする　項目をSetdefault = ""に設定
+            myActiveDirectoryDomain = ""    '初期値　未設定があると情報表示がクラッシュする　項目をSetdefault = ""に設定
         End Sub
 
         ''' <summary>

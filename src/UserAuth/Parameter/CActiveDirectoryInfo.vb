@@ -29,7 +29,7 @@ Namespace UserAuth.Parameter
         ''' </summary>
         ''' <remarks></remarks>
         Public Sub New()
-            myActiveDirectoryDomain = ""   '初期値 40040　未設定があると情報表示がクラッシュする　項目をSetdefault = ""に設定
+            myActiveDirectoryDomain = ""   '初期値　未設定があると情報表示がクラッシュする　項目をSetdefault = ""に設定
         End Sub
 
         ''' <summary>
