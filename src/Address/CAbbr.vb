@@ -492,7 +492,7 @@ Namespace Address
 				' Pads to the four digits of LENGTH_NUMBER: "12" gives "0012", while longer values
 				' come back unchanged. Empty or non-numeric numbers display as "".
 				If IsNumeric(myAbbrNo) Then
-					Return myAbbrNo.PadLeft(4, "0"c)
+					Return myAbbrNo.PadLeft(LENGTH_NUMBER, "0"c)
 				Else
 					Return ""
 				End If

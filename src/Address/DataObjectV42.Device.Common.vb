@@ -656,7 +656,7 @@ Namespace Address.Parameter
                 If IsNumeric(myAbbrNo) Then
                     ' PadLeft only widens, never cuts: "12" gives "0012", while "12345" stays
                     ' "12345". IsNumeric also accepts text such as "1.5", which gives "01.5".
-                    Return myAbbrNo.PadLeft(4, "0"c)
+                    Return myAbbrNo.PadLeft(CAbbr.LENGTH_NUMBER, "0"c)
                 End If
                 Return ""
             End Get
@@ -667,7 +667,7 @@ Namespace Address.Parameter
             Get
                 If IsNumeric(myGroupAbbrNo) Then
                     ' Group numbers pad to three digits, so "7" gives "007".
-                    Return myGroupAbbrNo.PadLeft(3, "0"c)
+                    Return myGroupAbbrNo.PadLeft(CGroupAbbr.LENGTH_NUMBER, "0"c)
                 End If
                 Return ""
             End Get

@@ -328,12 +328,10 @@ Namespace UserAuth.Parameter
             Get
                 ' IsNumeric also accepts signed, decimal and space-padded text, and PadLeft only
                 ' pads, never truncates. Examples: "7" gives "0007", "12345" stays "12345", "-3"
-                ' gives "00-3", and a non-numeric or empty ID gives "". The width 4 is written
-                ' here directly and LENGTH_NUMBER is not used, so changing one leaves the other as
-                ' it is.
+                ' gives "00-3", and a non-numeric or empty ID gives "". The width is LENGTH_NUMBER.
                 If IsNumeric(Me.myTrackID) Then
                     ' Zero Padding
-                    Return Me.myTrackID.PadLeft(4, "0"c)
+                    Return Me.myTrackID.PadLeft(LENGTH_NUMBER, "0"c)
                 Else
                     Return ""
                 End If
