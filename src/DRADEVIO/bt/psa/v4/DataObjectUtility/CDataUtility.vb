@@ -32,14 +32,11 @@ Namespace Global.DRADEVIO.bt.psa.v4.DataObjectUtility
                 End If
 
                 ' A String-typed property ends the walk, even if more segments remain in the path.
-                If proper.PropertyType.Name.Equals("String") Then
+                ' With no dot left, the value read here is the result whatever its type.
+                If proper.PropertyType.Name.Equals("String") OrElse Point = -1 Then
                     Return Convert.ToString(value)
                 End If
 
-                ' With no dot left, the value read here is the result.
-                If Point = -1 Then
-                    Return Convert.ToString(value)
-                End If
                 Dim newPath As String = path.Substring(Point + 1)
                 Return GetValueByPath(value, newPath)
             Catch ex As Exception
