@@ -132,6 +132,10 @@ Public Class BackupTests
         Assert.Equal("Hidden", loaded(1).ModelName)
         Assert.True(loaded.Update(item))
         Assert.Equal("Edited", loaded(1).ModelName)
+        item.IsLocalFileManagement = True
+        Assert.True(loaded.Update(item))
+        loaded(1).IsLocalFileManagement = False
+        Assert.Equal("printer.local", loaded(1).HostAddress)
         item.KeyIndex = 9
         Assert.False(loaded.Update(item))
         loaded.RemoveByKeyIndex(loaded.ItemByKeyIndex(0))

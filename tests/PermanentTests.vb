@@ -105,6 +105,11 @@ Public Class PermanentTests
 
         Dim ifax As New CPermanentIfax()
         Assert.Equal({CPermanentIfax.CharSet_us_ascii, CPermanentIfax.MaxResolutionSetting_SuperFine}, {ifax.CharSet, ifax.MaxResolutionSetting})
+
+        Dim pcFax As New CPCFaxSetting()
+        Dim memoryReceive As CPCFaxSetting = pcFax.Copy()
+        memoryReceive.ReceivingBoxDestination = CPCFaxSetting.RECEIVINGBOXDESTINATION_MEMORYRECEIVE
+        Assert.False(pcFax.Equals(memoryReceive))
     End Sub
 
 End Class

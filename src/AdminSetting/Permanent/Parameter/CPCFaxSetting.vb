@@ -22,7 +22,7 @@ Namespace AdminSetting.Permanent.Parameter
         ''' <summary>ファクス送信時に情報を受信する受信先ボックス 識別子</summary>
         Public Const RECEIVINGBOXDESTINATION_MEMORYRECEIVE As String = "MemoryReceive"
         ''' <summary>ファクス制御 識別子</summary>
-        Public Const RECEIVINGBOXDESTINATION_USERBOX As String = "MemoryReceive"
+        Public Const RECEIVINGBOXDESTINATION_USERBOX As String = "UserBox"
 
         ''' <summary>
         ''' Element names are fixed here, so renaming a property does not change the XML.

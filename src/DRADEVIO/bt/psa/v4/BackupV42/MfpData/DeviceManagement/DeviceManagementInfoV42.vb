@@ -50,8 +50,9 @@ Namespace Global.DRADEVIO.bt.psa.v4.BackupV42.MfpData.DeviceManagement
         Public Property HostAddress() As String
             Get
                 ' While IsLocalFileManagement is true, every reader gets this fixed text instead
-                ' of the stored address, including Copy, Equals and anything that outputs the
-                ' property. The stored value is kept and comes back once the flag is cleared.
+                ' of the stored address, including Equals and anything that outputs the
+                ' property. The stored value is kept, Copy takes it along, and it comes back once
+                ' the flag is cleared.
                 If IsLocalFileManagement = True Then Return "(ローカルファイル管理)"
 
                 Return myHostAddress
@@ -345,7 +346,7 @@ Namespace Global.DRADEVIO.bt.psa.v4.BackupV42.MfpData.DeviceManagement
             With data
                 .KeyIndex = KeyIndex
                 .ModelName = ModelName
-                .HostAddress = HostAddress
+                .HostAddress = myHostAddress
                 .GroupName = GroupName
                 .RegisterName = RegisterName
                 .MacAddress = MacAddress
